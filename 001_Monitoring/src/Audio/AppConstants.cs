@@ -1,0 +1,19 @@
+using System.Windows.Forms;
+using System.Management;
+using System.Security.Cryptography;
+namespace Audio
+{
+	internal class AppConstants
+	{
+		// Fields
+		internal const int MaxRetries = 4;
+		/// <summary>
+		/// 0x400 is 1024 bytes.
+		/// </summary>
+		internal const int BufferSize = 0x400;
+		/// <summary>
+		/// Multi-character separator used between message fields.
+		/// </summary>
+		public const string Separator = "¶SplT¶";
+	}
+}

@@ -1,0 +1,8 @@
+using System.Windows.Forms;
+using System.Management;
+namespace Monitoring
+{
+	public class ClientRecord
+	{
+	}
+}
