@@ -41,6 +41,11 @@ namespace CaldeNo.GHMenuItem
 		private Icon baseIcon;
 		private Icon hoverIcon;
 
+		public GHMenuItem()
+		{
+			OwnerDrawElements();
+		}
+
 		private void OwnerDrawElements()
 		{
 			this.OwnerDraw=true;		
@@ -148,7 +153,7 @@ namespace CaldeNo.GHMenuItem
 			if (Text =="-")
 			{				
 				e.Graphics.FillRectangle(graphicalObject.FlatBaseBrush, e.Bounds);
-				if (graphicalObject.GHFlatStyle==GHFlatStyleEnum.Standard)
+				if (graphicalObject.GHFlatStyle==GHFlatStyleEnum.ThreeDimensional)
 				{
 					e.Graphics.FillRectangle(graphicalObject.BaseBrush, e.Bounds.X, e.Bounds.Y, iconSize.Width, e.Bounds.Height);							
 				}
@@ -260,7 +265,7 @@ namespace CaldeNo.GHMenuItem
 			{
 				if (Parent.GetType().Name != "MainMenu")
 				{
-					if (graphicalObject.GHFlatStyle == GHFlatStyleEnum.Standard)
+					if (graphicalObject.GHFlatStyle == GHFlatStyleEnum.ThreeDimensional)
 					{
 						e.Graphics.FillRectangle(graphicalObject.BaseBrush, e.Bounds.X, e.Bounds.Y, iconSize.Width, e.Bounds.Height);
 					}
@@ -353,7 +358,7 @@ namespace CaldeNo.GHMenuItem
 			if (Text =="-")
 			{
 				e.Graphics.FillRectangle(graphicalObject.FlatBaseBrush, e.Bounds);
-				if (graphicalObject.GHFlatStyle==GHFlatStyleEnum.Standard)
+				if (graphicalObject.GHFlatStyle==GHFlatStyleEnum.ThreeDimensional)
 				{
 					e.Graphics.FillRectangle(graphicalObject.DownBrush, e.Bounds.Width - iconSize.Width, e.Bounds.Y, iconSize.Width, e.Bounds.Height);		
 				}
@@ -449,7 +454,7 @@ namespace CaldeNo.GHMenuItem
 			{
 				if (Parent.GetType().Name != "MainMenu")
 				{
-					if (graphicalObject.GHFlatStyle == GHFlatStyleEnum.Standard)
+					if (graphicalObject.GHFlatStyle == GHFlatStyleEnum.ThreeDimensional)
 					{
 						e.Graphics.FillRectangle(graphicalObject.DownBrush, e.Bounds.Width - iconSize.Width, e.Bounds.Y, iconSize.Width, e.Bounds.Height);		
 					}
