@@ -408,7 +408,8 @@ namespace CaldeNo.GHHTMLExporter
 			//writing logo on Application.StartupPath
 			ResourceManager ResourceLogo=new ResourceManager("GHHTMLExporter.GHHTMLExporter",Assembly.GetExecutingAssembly());
 			Image img=(Image)(ResourceLogo.GetObject("PSLogo"));
-			img.Save(FromLogo,ImageFormat.Jpeg);
+			// Saved through a stream, so the path is resolved as every other file path here.
+			using (FileStream logoStream=new FileStream(FromLogo,FileMode.Create)) img.Save(logoStream,ImageFormat.Jpeg);
 
 			// Backslashes are needed here because the logo's file path is built from LogoAddress,
 			// which is written into the page as a forward-slash URL. The replacement only runs
