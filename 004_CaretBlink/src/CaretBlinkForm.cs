@@ -44,10 +44,10 @@ namespace CaretBlink
 
         #region Constants
         #region Parameters
-        private const uint SPI_SETKEYBOARDSPEED = 10;
-        private const uint SPI_SETKEYBOARDDELAY = 11;
-        private const uint SPI_SETCARETTIMEOUT = 22;
-        private const uint SPI_SETCARETWIDTH = 23;
+        private const uint SPI_GETKEYBOARDSPEED = 10;
+        private const uint SPI_SETKEYBOARDSPEED = 11;
+        private const uint SPI_GETKEYBOARDDELAY = 22;
+        private const uint SPI_SETKEYBOARDDELAY = 23;
         #endregion
 
         #region Setting Attributes
@@ -89,6 +89,61 @@ namespace CaretBlink
             // visual styles.
             Application.EnableVisualStyles();
             InitializeComponent();
+        }
+        #endregion
+
+        #region Handlers
+        private void CaretBlinkForm_Load(object sender, System.EventArgs e)
+        {
+            int delay = 0;
+            int speed = 0;
+            SystemParametersInfo(SPI_GETKEYBOARDDELAY, 0, ref delay, 0);
+            SystemParametersInfo(SPI_GETKEYBOARDSPEED, 0, ref speed, 0);
+            repeatDelayTrackBar.Value = delay;
+            repeatRateTrackBar.Value = speed;
+            cursorBlinkTrackBar.Value = (int)GetCaretBlinkTime();
+            blinkTimer.Enabled = true;
+            // Setting the sliders above raises ValueChanged, which turns Apply on.
+            applyButton.Enabled = false;
+        }
+
+        private void trackBar_ValueChanged(object sender, System.EventArgs e)
+        {
+            applyButton.Enabled = true;
+        }
+
+        private void cursorBlinkTrackBar_ValueChanged(object sender, System.EventArgs e)
+        {
+            blinkTimer.Interval = cursorBlinkTrackBar.Value;
+            applyButton.Enabled = true;
+        }
+
+        private void blinkTimer_Elapsed(object sender, System.Timers.ElapsedEventArgs e)
+        {
+            cursorPictureBox.Visible = !cursorPictureBox.Visible;
+        }
+
+        private void ApplySettings()
+        {
+            SystemParametersInfo(SPI_SETKEYBOARDDELAY, (short)repeatDelayTrackBar.Value, 0, SPIF_SENDCHANGE);
+            SystemParametersInfo(SPI_SETKEYBOARDSPEED, (short)repeatRateTrackBar.Value, 0, SPIF_SENDCHANGE);
+        }
+
+        private void okButton_Click(object sender, System.EventArgs e)
+        {
+            ApplySettings();
+            Close();
+        }
+
+        private void cancelButton_Click(object sender, System.EventArgs e)
+        {
+            Close();
+        }
+
+        private void applyButton_Click(object sender, System.EventArgs e)
+        {
+            ApplySettings();
+            applyButton.Enabled = false;
         }
         #endregion
 
