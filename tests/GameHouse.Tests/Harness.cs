@@ -16,7 +16,10 @@ namespace GameHouse.Tests
 	{
 		public static object Call(object target, string method, params object[] args)
 		{
-			return target.GetType().GetMethod(method, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public | BindingFlags.Static).Invoke(target, args);
+			foreach (MethodInfo candidate in target.GetType().GetMethods(BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public))
+				if (candidate.Name == method && candidate.GetParameters().Length == args.Length)
+					return candidate.Invoke(target, args);
+			throw new MissingMethodException(method);
 		}
 
 		public static T Field<T>(object target, string name)

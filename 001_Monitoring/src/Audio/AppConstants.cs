@@ -1,3 +1,5 @@
+using System;
+using System.Text;
 using System.Windows.Forms;
 using System.Management;
 using System.Security.Cryptography;
@@ -15,5 +17,15 @@ namespace Audio
 		/// Multi-character separator used between message fields.
 		/// </summary>
 		public const string Separator = "¶SplT¶";
+
+		// Methods
+		/// <summary>
+		/// The form a field travels in between client and server: Base64 of its UTF-8 bytes, which
+		/// can never contain Separator.
+		/// </summary>
+		internal static string Encode(string text)
+		{
+			return Convert.ToBase64String(Encoding.UTF8.GetBytes(text));
+		}
 	}
 }

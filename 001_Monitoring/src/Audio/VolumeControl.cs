@@ -53,6 +53,49 @@ namespace Audio
 		}
 
 		/// <summary>
+		/// Opens mixer 0 and keeps the id and range of its speakers' volume control.
+		/// </summary>
+		private void InitializeMixer()
+		{
+			int result = MixerOpen(ref mixerHandle, 0, IntPtr.Zero, IntPtr.Zero, ObjectMixerFlag);
+			if (result != NoError)
+			{
+				throw new VolumeControlException("Error opening mixer.\nResult = " + result.ToString("X8"));
+			}
+			MixerLine line = new MixerLine();
+			line.Size = (uint)Marshal.SizeOf(line);
+			line.ComponentType = ComponentTypeDestinationFirst + ComponentTypeSpeakers;
+			result = MixerGetLineInfo(mixerHandle, ref line, ObjectHMixerFlag | GetLineInfoComponentType);
+			if (result != NoError)
+			{
+				throw new VolumeControlException("Error finding the speakers line.\nResult = " + result.ToString("X8"));
+			}
+			MixerLineControls lineControls = new MixerLineControls();
+			lineControls.Size = (uint)Marshal.SizeOf(lineControls);
+			lineControls.LineId = line.LineId;
+			lineControls.ControlType = ControlTypeVolume;
+			lineControls.ControlCount = 1;
+			lineControls.ItemSize = (uint)Marshal.SizeOf(typeof(MixerControlData));
+			lineControls.Pointer = Marshal.AllocCoTaskMem((int)lineControls.ItemSize);
+			try
+			{
+				result = MixerGetLineControls(mixerHandle, ref lineControls, ObjectHMixerFlag | GetLineControlsOneByType);
+				if (result != NoError)
+				{
+					throw new VolumeControlException("Error finding the volume control.\nResult = " + result.ToString("X8"));
+				}
+				MixerControlData control = (MixerControlData)Marshal.PtrToStructure(lineControls.Pointer, typeof(MixerControlData));
+				volumeControlId = control.ControlId;
+				volumeMinimum = (uint)control.RangeData.Minimum;
+				volumeMaximum = (uint)control.RangeData.Maximum;
+			}
+			finally
+			{
+				Marshal.FreeCoTaskMem(lineControls.Pointer);
+			}
+		}
+
+		/// <summary>
 		/// Closes the mixer handle at finalization; a nonzero result throws from the finalizer
 		/// thread.
 		/// </summary>
@@ -136,7 +179,7 @@ namespace Audio
 		/// as a union.
 		/// </summary>
 		[StructLayout(LayoutKind.Explicit, CharSet = CharSet.Auto)]
-		private struct MixerControlData
+		private unsafe struct MixerControlData
 		{
 			[FieldOffset(0)]
 			public uint ControlId;
@@ -149,14 +192,13 @@ namespace Audio
 			[FieldOffset(16)]
 			public uint Reserved3;
 			/// <summary>
-			/// Short name occupies 16 chars from offset 20, long name 64 from 36.
+			/// Short name occupies 16 chars from offset 20, long name 64 from 36. They are inline
+			/// buffers: a string field at these offsets can't load in a 64-bit process.
 			/// </summary>
 			[FieldOffset(20)]
-			[MarshalAs(UnmanagedType.ByValTStr, SizeConst = 16)]
-			public string ShortName;
+			public fixed byte ShortName[16];
 			[FieldOffset(36)]
-			[MarshalAs(UnmanagedType.ByValTStr, SizeConst = 64)]
-			public string LongName;
+			public fixed byte LongName[64];
 			[FieldOffset(100)]
 			public MixerRange RangeData;
 			[FieldOffset(100)]

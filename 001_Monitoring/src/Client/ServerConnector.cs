@@ -56,6 +56,7 @@ namespace Client
 		private string userCode = string.Empty;
 		private string dataFilePath;
 		private System.ComponentModel.Container components = null;
+		private Errors.StringList admins = new Errors.StringList();
 		
 		// Methods
 		public ServerConnector()
@@ -68,6 +69,28 @@ namespace Client
 			localAddress = Audio.AppConstants.Encode(hostAddress.Split(new char[] { ':' })[0]);
 		}
 		
+		private void InitializeComponent()
+		{
+			components = new System.ComponentModel.Container();
+		}
+
+		/// <summary>
+		/// Reads the administrators' user names, one a line; no file, no admins.
+		/// </summary>
+		public void LoadAdmins(string path)
+		{
+			dataFilePath = path;
+			admins.Clear();
+			if (!System.IO.File.Exists(dataFilePath))
+			{
+				return;
+			}
+			foreach (string userName in System.IO.File.ReadAllLines(dataFilePath))
+			{
+				((IList)admins).Add(userName);
+			}
+		}
+
 		/// <summary>
 		/// Disposes designer components only on explicit disposal, not from a finalizer.
 		/// </summary>

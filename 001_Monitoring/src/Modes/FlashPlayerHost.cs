@@ -15,5 +15,13 @@ namespace Modes
 		{
 			flashPlayer = player;
 		}
+
+		/// <summary>
+		/// Loads the movie into the player's base layer.
+		/// </summary>
+		public void LoadMovie(string path)
+		{
+			flashPlayer.LoadMovie(0, path);
+		}
 	}
 }

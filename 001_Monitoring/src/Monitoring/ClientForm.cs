@@ -120,6 +120,76 @@ namespace Monitoring
 			UpdateStatus();
 		}
 
+		private void ExitDuplicateInstance()
+		{
+			// Only this new copy ends; the one already running is left alone.
+			Environment.Exit(0);
+		}
+
+		private void ConfigureLayout()
+		{
+			flashPlayer.Dock = DockStyle.Fill;
+			TopMost = true;
+		}
+
+		private void LoadSettings()
+		{
+			using (Microsoft.Win32.RegistryKey key = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(RegistryKeyPath))
+			{
+				if (key == null)
+				{
+					return;
+				}
+				serverAddress = Convert.ToString(key.GetValue("ServerIP", serverAddress));
+				serverPort = Convert.ToInt32(key.GetValue("ServerPort", serverPort));
+				clientNumber = Convert.ToInt32(key.GetValue("ClientNumber", clientNumber));
+				sessionName = Convert.ToString(key.GetValue("SessionName", sessionName));
+			}
+		}
+
+		private void LoadGames()
+		{
+			games = new Hashtable();
+			if (!File.Exists(cacheFilePath))
+			{
+				return;
+			}
+			// The cache holds title and path pairs, all fields split by the same separator.
+			string[] fields = File.ReadAllText(cacheFilePath).Split(FieldSeparator);
+			for (int index = 0; index + 1 < fields.Length; index += 2)
+			{
+				games[fields[index]] = new GameEntry(fields[index], fields[index + 1]);
+			}
+		}
+
+		private void UpdateStatus()
+		{
+			processes = Process.GetProcesses();
+			Array.Sort(processes, processComparer);
+			ArrayList endedGames = new ArrayList();
+			foreach (object processId in runningGames.Keys)
+			{
+				if (Array.BinarySearch(processes, processId, processIdComparer) < 0)
+				{
+					endedGames.Add(processId);
+				}
+			}
+			foreach (object processId in endedGames)
+			{
+				runningGames.Remove(processId);
+			}
+		}
+
+		private void UpdateStatus(object sender, ElapsedEventArgs e)
+		{
+			UpdateStatus();
+		}
+
+		private void OnMinuteElapsed(object sender, ElapsedEventArgs e)
+		{
+			UpdateStatus();
+		}
+
 		protected override void Dispose(bool disposing)
 		{
 			if (disposing && components != null)

@@ -17,6 +17,7 @@ namespace Protocol
 		private ushort command;
 		private ushort checksum;
 		private byte[] payload;
+		private byte[] packet;
 
 		// Methods
 		public PacketBuffer()
@@ -34,6 +35,29 @@ namespace Protocol
 				payload[index] = 35;
 			}
 			Build();
+		}
+
+		/// <summary>
+		/// Lays the header and the payload into one packet; the checksum is the 16-bit sum of the
+		/// payload bytes. Multi-byte fields go low byte first.
+		/// </summary>
+		private void Build()
+		{
+			checksum = 0;
+			foreach (byte value in payload)
+			{
+				checksum = (ushort)(checksum + value);
+			}
+			packet = new byte[MaxPacketLength];
+			packet[0] = headerSize;
+			packet[1] = flags;
+			packet[2] = (byte)sequence;
+			packet[3] = (byte)(sequence >> 8);
+			packet[4] = (byte)command;
+			packet[5] = (byte)(command >> 8);
+			packet[6] = (byte)checksum;
+			packet[7] = (byte)(checksum >> 8);
+			payload.CopyTo(packet, HeaderLength);
 		}
 	}
 }
