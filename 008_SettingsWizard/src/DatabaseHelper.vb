@@ -31,4 +31,40 @@ Partial Public Class DatabaseHelper
 
     End Sub
     Private mobjCommandBuilder As OleDbCommandBuilder
+
+    ''' <summary>
+    ''' Opens the Jet database at strPath.
+    ''' </summary>
+    Public Shared Function OpenConnection(ByVal strPath As String, ByVal strPassword As String) As OleDbConnection
+        Dim objConnection As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strPath & ";Jet OLEDB:Database Password=" & strPassword)
+        objConnection.Open()
+        Return objConnection
+    End Function
+
+    Public Sub RunQuery(ByVal strQuerySource As String, ByVal strConnectionString As String, ByVal strQueryName As String, Optional ByVal strSortExpression As String = "")
+        mobjConnection = New OleDbConnection(strConnectionString)
+        RunAdapter(strQuerySource, strQueryName)
+        If strSortExpression <> "" Then mobjDataSet.Tables(strQueryName).DefaultView.Sort = strSortExpression
+    End Sub
+
+    ''' <summary>
+    ''' Fills a fresh DataSet with the rows of strSQL, ready for RunUpdate to write back.
+    ''' </summary>
+    Public Sub RunAdapter(ByVal strSQL As String, ByVal strTableName As String)
+        Dispose()
+        mobjDataSet = New DataSet
+        mobjDataAdapter = New OleDbDataAdapter(strSQL, mobjConnection)
+        mobjCommandBuilder = New OleDbCommandBuilder(mobjDataAdapter)
+        mobjDataAdapter.Fill(mobjDataSet, strTableName)
+    End Sub
+
+    Public ReadOnly Property QueryResult() As DataSet
+        Get
+            Return mobjDataSet
+        End Get
+    End Property
+
+    Public Sub RunUpdate()
+        mobjDataAdapter.Update(mobjDataSet.Tables(0))
+    End Sub
 End Class

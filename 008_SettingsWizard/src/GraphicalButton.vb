@@ -55,6 +55,51 @@ Partial Public Class GraphicalButton
         MyBase.Dispose(disposing)
     End Sub
 
+    Private Sub InitializeComponent()
+        components = New System.ComponentModel.Container()
+    End Sub
+
+    ' back to the normal state when the pointer leaves
+    Private Sub ButtonMouseLeave(ByVal sender As Object, ByVal e As EventArgs)
+        m_CurrentState = GHButtonStateEnum.NormalState
+        Me.Invalidate()
+    End Sub
+
+    Private Sub ButtonGotFocus(ByVal sender As Object, ByVal e As EventArgs)
+        m_isFocused = True
+        Me.Invalidate()
+    End Sub
+
+    Private Sub ButtonLostFocus(ByVal sender As Object, ByVal e As EventArgs)
+        m_isFocused = False
+        Me.Invalidate()
+    End Sub
+
+    Private Sub ButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Focus()
+    End Sub
+
+    ' hover, or down while the left button is pressed
+    Private Sub RefreshButton(ByVal sender As Object, ByVal e As EventArgs)
+        If Control.MouseButtons = MouseButtons.Left Then
+            m_CurrentState = GHButtonStateEnum.DownState
+        Else
+            m_CurrentState = GHButtonStateEnum.HoverState
+        End If
+        Me.Invalidate()
+    End Sub
+
+    ' the face follows the size; the pointer is over the button
+    Private Sub UpdateButton(ByVal sender As Object, ByVal e As EventArgs)
+        m_buttonRectangle = New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
+        m_CurrentState = GHButtonStateEnum.HoverState
+        Me.Invalidate()
+    End Sub
+
+    ' a change to the shared look repaints
+    Private Sub GraphicalObjectChanged(ByVal sender As Object) Handles m_graphicalObject.PropertyChanged
+        Me.Invalidate()
+    End Sub
 #End Region
 
 #Region "Graphical Properties"
@@ -73,7 +118,7 @@ Partial Public Class GraphicalButton
 
 
     ' set font
-    Public Overrides Property Font() As Font
+    Public Overrides Property Font() As Font Implements IGHGraphicalControl.Font
         Get
             Return MyBase.Font
         End Get
@@ -132,7 +177,7 @@ Partial Public Class GraphicalButton
         ' draw state
         If m_graphicalObject.GHFlatStyle = GHFlatStyleEnum.Flat Then
             ' draw flat base state
-            If (m_CurrentState = GHButtonStateEnum.Base) Then
+            If (m_CurrentState = GHButtonStateEnum.NormalState) Then
                 pevent.Graphics.FillRectangle(m_graphicalObject.FlatBaseBrush, m_buttonRectangle)
                 ' draw text
                 If Me.Enabled Then
@@ -141,7 +186,7 @@ Partial Public Class GraphicalButton
                     pevent.Graphics.DrawString(MyBase.Text, MyBase.Font, m_graphicalObject.DisabledTextBrush, New RectangleF(location, buttonTextSize), sf)
                 End If
                 ' draw flat hover state
-            ElseIf (m_CurrentState = GHButtonStateEnum.Hover) Then
+            ElseIf (m_CurrentState = GHButtonStateEnum.HoverState) Then
                 pevent.Graphics.FillRectangle(m_graphicalObject.FlatHoverBrush, m_buttonRectangle)
                 ' draw text
                 If Me.Enabled Then
@@ -150,7 +195,7 @@ Partial Public Class GraphicalButton
                     pevent.Graphics.DrawString(MyBase.Text, MyBase.Font, m_graphicalObject.DisabledTextBrush, New RectangleF(location, buttonTextSize), sf)
                 End If
                 ' draw flat down state
-            ElseIf (m_CurrentState = GHButtonStateEnum.Down) Then
+            ElseIf (m_CurrentState = GHButtonStateEnum.DownState) Then
                 pevent.Graphics.FillRectangle(m_graphicalObject.FlatDownBrush, m_buttonRectangle)
                 ' draw text
                 If Me.Enabled Then
@@ -160,9 +205,9 @@ Partial Public Class GraphicalButton
                     pevent.Graphics.DrawString(MyBase.Text, MyBase.Font, m_graphicalObject.DisabledTextBrush, New RectangleF(location, buttonTextSize), sf)
                 End If
             End If
-        ElseIf m_graphicalObject.GHFlatStyle = GHFlatStyleEnum.Standard Then
+        ElseIf m_graphicalObject.GHFlatStyle = GHFlatStyleEnum.ThreeDimensional Then
             ' draw base state
-            If (m_CurrentState = GHButtonStateEnum.Base) Then
+            If (m_CurrentState = GHButtonStateEnum.NormalState) Then
                 pevent.Graphics.FillRectangle(m_graphicalObject.BaseBrush, m_buttonRectangle)
                 ' draw text
                 If Me.Enabled Then
@@ -171,7 +216,7 @@ Partial Public Class GraphicalButton
                     pevent.Graphics.DrawString(MyBase.Text, MyBase.Font, m_graphicalObject.DisabledTextBrush, New RectangleF(location, buttonTextSize), sf)
                 End If
                 ' draw hover state
-            ElseIf (m_CurrentState = GHButtonStateEnum.Hover) Then
+            ElseIf (m_CurrentState = GHButtonStateEnum.HoverState) Then
                 pevent.Graphics.FillRectangle(m_graphicalObject.HoverBrush, m_buttonRectangle)
                 ' draw text
                 If Me.Enabled Then
@@ -180,7 +225,7 @@ Partial Public Class GraphicalButton
                     pevent.Graphics.DrawString(MyBase.Text, MyBase.Font, New SolidBrush(SystemColors.GrayText), New RectangleF(location, buttonTextSize), sf)
                 End If
                 ' draw down state
-            ElseIf (m_CurrentState = GHButtonStateEnum.Down) Then
+            ElseIf (m_CurrentState = GHButtonStateEnum.DownState) Then
                 pevent.Graphics.FillRectangle(m_graphicalObject.HoverDownBrush, m_buttonRectangle)
                 ' draw text
                 If Me.Enabled Then

@@ -47,7 +47,7 @@ Partial Public Class SettingsWizardForm
             Exit Sub
 
         End If
-
+        UpdateStepPanels()
 
     End Sub
 
@@ -169,7 +169,7 @@ Partial Public Class SettingsWizardForm
         'Games
         query.RunAdapter("SELECT * FROM Games", "Games")
         For i = 0 To query.QueryResult.Tables(0).Rows.Count - 1
-            Dim lvi As New ListViewItem(query.QueryResult.Tables(0).Rows(i)("GameTitle"))
+            Dim lvi As New ListViewItem(CStr(query.QueryResult.Tables(0).Rows(i)("GameTitle")))
             lvi.SubItems.Add(query.QueryResult.Tables(0).Rows(i)("ExecutableAddress"))
             lvi.SubItems.Add(query.QueryResult.Tables(0).Rows(i)("WorkingDirectory"))
             lvi.SubItems.Add(query.QueryResult.Tables(0).Rows(i)("Arguments"))
