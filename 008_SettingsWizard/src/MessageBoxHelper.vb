@@ -90,16 +90,15 @@ Public Class MessageBoxHelper
         frm.Controls.Add(pic)
 
         Dim lbl As New Label
-        lbl.AutoSize = True
-        lbl.MaximumSize = New Size(360, 0)
         lbl.Text = text
+        lbl.Size = lbl.GetPreferredSize(New Size(360, 0))
         lbl.Location = New Point(pic.Right + mintKeySpacingX, mintKeySpacingY)
         frm.Controls.Add(lbl)
 
         Dim buttonSize As New Size(80, 26)
         Dim rowWidth As Integer = labels.Length * (buttonSize.Width + mintKeySpacingX) - mintKeySpacingX
-        Dim width As Integer = Math.Max(lbl.Left + lbl.PreferredSize.Width, rowWidth) + mintKeySpacingX
-        Dim top As Integer = Math.Max(pic.Bottom, lbl.Top + lbl.PreferredSize.Height) + mintKeySpacingY * 2
+        Dim width As Integer = Math.Max(lbl.Right, rowWidth) + mintKeySpacingX
+        Dim top As Integer = Math.Max(pic.Bottom, lbl.Bottom) + mintKeySpacingY * 2
         Dim i As Integer
         For i = 0 To labels.Length - 1
             Dim btn As New GraphicalButton

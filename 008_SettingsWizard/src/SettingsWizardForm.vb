@@ -13,11 +13,9 @@ Partial Public Class SettingsWizardForm
 
                     SetRunWizardFlag(1)
                     CloseDatabase()
-                    Application.Exit()
                 Case Windows.Forms.DialogResult.No
                     SetRunWizardFlag(0)
                     CloseDatabase()
-                    Application.Exit()
             End Select
 
         Else
