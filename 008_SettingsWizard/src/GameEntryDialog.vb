@@ -49,10 +49,7 @@ Public Class GameEntryDialog
     End Property
 
     ' editing a game only changes the caption
-    Public Property EditMode() As Boolean
-        Get
-            Return Me.Text = "Edit Game"
-        End Get
+    Public WriteOnly Property EditMode() As Boolean
         Set(ByVal Value As Boolean)
             Me.Text = IIf(Value, "Edit Game", "Add Game")
         End Set

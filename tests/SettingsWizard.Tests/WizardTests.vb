@@ -123,7 +123,7 @@ Public Class WizardTests
         Dim edit As Button = Harness.Member(wizard, "btnEditGame")
         Dim fill As Func(Of Form, DialogResult) = Function(dialog)
                                                        Dim entry As GameEntryDialog = dialog
-                                                       entry.Title = IIf(entry.EditMode, "Chess 2", "Chess")
+                                                       entry.Title = IIf(entry.Text = "Edit Game", "Chess 2", "Chess")
                                                        entry.ExecutableAddress = "chess.exe"
                                                        Return DialogResult.OK
                                                    End Function
