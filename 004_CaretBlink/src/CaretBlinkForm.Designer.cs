@@ -136,6 +136,7 @@ namespace CaretBlink
             this.repeatRateLabel.Location = new System.Drawing.Point(56, 88);
             this.repeatRateLabel.Name = "repeatRateLabel";
             this.repeatRateLabel.Size = new System.Drawing.Size(120, 16);
+            this.repeatRateLabel.TabIndex = 1;
             this.repeatRateLabel.Text = "&Repeat rate:";
             // 
             // slowRateLabel
@@ -167,6 +168,7 @@ namespace CaretBlink
             this.testLabel.Location = new System.Drawing.Point(12, 160);
             this.testLabel.Name = "testLabel";
             this.testLabel.Size = new System.Drawing.Size(336, 16);
+            this.testLabel.TabIndex = 2;
             this.testLabel.Text = "Click here and hold down a key to &test repeat rate:";
             // 
             // testTextBox

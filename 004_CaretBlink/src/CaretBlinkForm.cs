@@ -99,7 +99,7 @@ namespace CaretBlink
             int speed = 0;
             SystemParametersInfo(SPI_GETKEYBOARDDELAY, 0, ref delay, 0);
             SystemParametersInfo(SPI_GETKEYBOARDSPEED, 0, ref speed, 0);
-            repeatDelayTrackBar.Value = delay;
+            repeatDelayTrackBar.Value = repeatDelayTrackBar.Maximum - delay;
             repeatRateTrackBar.Value = speed;
             cursorBlinkTrackBar.Value = (int)GetCaretBlinkTime();
             blinkTimer.Enabled = true;
@@ -125,7 +125,7 @@ namespace CaretBlink
 
         private void ApplySettings()
         {
-            SystemParametersInfo(SPI_SETKEYBOARDDELAY, (short)repeatDelayTrackBar.Value, 0, SPIF_SENDCHANGE);
+            SystemParametersInfo(SPI_SETKEYBOARDDELAY, (short)(repeatDelayTrackBar.Maximum - repeatDelayTrackBar.Value), 0, SPIF_SENDCHANGE);
             SystemParametersInfo(SPI_SETKEYBOARDSPEED, (short)repeatRateTrackBar.Value, 0, SPIF_SENDCHANGE);
         }
 

@@ -23,7 +23,8 @@ namespace GameHouse.Tests
 			File.WriteAllText(Path.Combine(home, ".gamehouse-user32"), "10 20 2 600\n");
 			CaretBlinkForm form = Loaded();
 
-			Assert.Equal(2, Harness.Field<TrackBar>(form, "repeatDelayTrackBar").Value);
+			// The slider runs Long (delay 3) to Short (delay 0), so delay 2 sits at 1.
+			Assert.Equal(1, Harness.Field<TrackBar>(form, "repeatDelayTrackBar").Value);
 			Assert.Equal(20, Harness.Field<TrackBar>(form, "repeatRateTrackBar").Value);
 			Assert.Equal(600, Harness.Field<TrackBar>(form, "cursorBlinkTrackBar").Value);
 			Assert.False(Harness.Field<Button>(form, "applyButton").Enabled);
@@ -46,9 +47,9 @@ namespace GameHouse.Tests
 			Assert.Equal(12, Harness.Field<TrackBar>(Loaded(), "repeatRateTrackBar").Value);
 
 			CaretBlinkForm third = Loaded();
-			Harness.Field<TrackBar>(third, "repeatDelayTrackBar").Value = 0;
+			Harness.Field<TrackBar>(third, "repeatDelayTrackBar").Value = 3;
 			Harness.Call(third, "okButton_Click", third, EventArgs.Empty);
-			Assert.Equal(0, Harness.Field<TrackBar>(Loaded(), "repeatDelayTrackBar").Value);
+			Assert.Equal("0", File.ReadAllText(Path.Combine(home, ".gamehouse-user32")).Split(' ')[2]);
 		}
 
 		[Fact]

@@ -65,7 +65,7 @@ namespace Ui
 			// 
 			this.fourthLabel.Location = new System.Drawing.Point(12, 128);
 			this.fourthLabel.Name = "fourthLabel";
-			this.fourthLabel.Size = new System.Drawing.Size(264, 16);
+			this.fourthLabel.Size = new System.Drawing.Size(276, 16);
 			this.fourthLabel.Text = "The client uses these settings from its next start.";
 			// 
 			// optionCheckBox
