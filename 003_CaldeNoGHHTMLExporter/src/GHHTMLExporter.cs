@@ -103,18 +103,19 @@ namespace CaldeNo.GHHTMLExporter
 			// path is removed first. This sequence is repeated in every Export method.
 			if (File.Exists(this.FileName)) File.Delete(this.FileName);
 
-			FileStream ObjF=new FileStream(this.FileName,FileMode.CreateNew,FileAccess.ReadWrite,FileShare.ReadWrite);
-			StreamWriter ObjW=new StreamWriter(ObjF);
+			using (FileStream ObjF=new FileStream(this.FileName,FileMode.CreateNew,FileAccess.ReadWrite,FileShare.ReadWrite))
+			using (StreamWriter ObjW=new StreamWriter(ObjF))
+			{
+				WriteStart(ObjW,Title);
+				// From and To are shown only when they are not empty. The details export passes no
+				// chart type.
+				WriteTitlePart(ObjW,Title,ExportDate,From,To,string.Empty);
+				WriteContent(ObjW,string.Empty,string.Empty,Details,true);
+				WriteEnd(ObjW);
 
-			WriteStart(ObjW,Title);
-			// From and To are shown only when they are not empty. The details export passes no
-			// chart type.
-			WriteTitlePart(ObjW,Title,ExportDate,From,To,string.Empty);
-			WriteContent(ObjW,string.Empty,string.Empty,Details,true);
-			WriteEnd(ObjW);
-
-			ObjW.Close();
-			ObjF.Close();
+				ObjW.Close();
+				ObjF.Close();
+			}
 
 			// The logo is copied only after the writer and stream are closed. An exception while
 			// writing leaves the page without its logo.
@@ -132,19 +133,20 @@ namespace CaldeNo.GHHTMLExporter
 		{
 			if (File.Exists(this.FileName)) File.Delete(this.FileName);
 
-			FileStream ObjF=new FileStream(this.FileName,FileMode.CreateNew,FileAccess.ReadWrite,FileShare.ReadWrite);
-			StreamWriter ObjW=new StreamWriter(ObjF);
+			using (FileStream ObjF=new FileStream(this.FileName,FileMode.CreateNew,FileAccess.ReadWrite,FileShare.ReadWrite))
+			using (StreamWriter ObjW=new StreamWriter(ObjF))
+			{
+				WriteStart(ObjW,Title);
+				WriteTitlePart(ObjW,Title,ExportDate,string.Empty,string.Empty,string.Empty);
+				// Both tables are written one after the other on the same page. Each TableInfo's
+				// Header and Footer are only emitted when they are not empty.
+				WriteContent(ObjW,FirstTable.Header,FirstTable.Footer,FirstTable.Table,false);
+				WriteContent(ObjW,SecTable.Header,SecTable.Footer,SecTable.Table,false);
+				WriteEnd(ObjW);
 
-			WriteStart(ObjW,Title);
-			WriteTitlePart(ObjW,Title,ExportDate,string.Empty,string.Empty,string.Empty);
-			// Both tables are written one after the other on the same page. Each TableInfo's
-			// Header and Footer are only emitted when they are not empty.
-			WriteContent(ObjW,FirstTable.Header,FirstTable.Footer,FirstTable.Table,false);
-			WriteContent(ObjW,SecTable.Header,SecTable.Footer,SecTable.Table,false);
-			WriteEnd(ObjW);
-
-			ObjW.Close();
-			ObjF.Close();
+				ObjW.Close();
+				ObjF.Close();
+			}
 
 			CopyLogoToDest();
 		}
@@ -159,16 +161,17 @@ namespace CaldeNo.GHHTMLExporter
 		{
 			if (File.Exists(this.FileName)) File.Delete(this.FileName);
 
-			FileStream ObjF=new FileStream(this.FileName,FileMode.CreateNew,FileAccess.ReadWrite,FileShare.ReadWrite);
-			StreamWriter ObjW=new StreamWriter(ObjF);
+			using (FileStream ObjF=new FileStream(this.FileName,FileMode.CreateNew,FileAccess.ReadWrite,FileShare.ReadWrite))
+			using (StreamWriter ObjW=new StreamWriter(ObjF))
+			{
+				WriteStart(ObjW,Title);
+				WriteTitlePart(ObjW,Title,ExportDate,string.Empty,string.Empty,string.Empty);
+				WriteContent(ObjW,string.Empty,string.Empty,SearchResults,true);
+				WriteEnd(ObjW);
 
-			WriteStart(ObjW,Title);
-			WriteTitlePart(ObjW,Title,ExportDate,string.Empty,string.Empty,string.Empty);
-			WriteContent(ObjW,string.Empty,string.Empty,SearchResults,true);
-			WriteEnd(ObjW);
-
-			ObjW.Close();
-			ObjF.Close();
+				ObjW.Close();
+				ObjF.Close();
+			}
 
 			CopyLogoToDest();
 		}
@@ -188,19 +191,20 @@ namespace CaldeNo.GHHTMLExporter
 		{
 			if (File.Exists(this.FileName)) File.Delete(this.FileName);
 
-			FileStream ObjF=new FileStream(this.FileName,FileMode.CreateNew,FileAccess.ReadWrite,FileShare.ReadWrite);
-			StreamWriter ObjW=new StreamWriter(ObjF);
+			using (FileStream ObjF=new FileStream(this.FileName,FileMode.CreateNew,FileAccess.ReadWrite,FileShare.ReadWrite))
+			using (StreamWriter ObjW=new StreamWriter(ObjF))
+			{
+				WriteStart(ObjW,Title);
+				WriteTitlePart(ObjW,Title,ExportDate,From,To,string.Empty);
+				// This calls the image overload of WriteContent, which is chosen by the string
+				// ImageAddress argument. ImageAddress is used as-is as the img src and is not copied
+				// by this class.
+				WriteContent(ObjW,Header,Footer,ImageAddress, chartSize);
+				WriteEnd(ObjW);
 
-			WriteStart(ObjW,Title);
-			WriteTitlePart(ObjW,Title,ExportDate,From,To,string.Empty);
-			// This calls the image overload of WriteContent, which is chosen by the string
-			// ImageAddress argument. ImageAddress is used as-is as the img src and is not copied
-			// by this class.
-			WriteContent(ObjW,Header,Footer,ImageAddress, chartSize);
-			WriteEnd(ObjW);
-
-			ObjW.Close();
-			ObjF.Close();
+				ObjW.Close();
+				ObjF.Close();
+			}
 
 			CopyLogoToDest();
 		}
@@ -220,18 +224,19 @@ namespace CaldeNo.GHHTMLExporter
 		{
 			if (File.Exists(this.FileName)) File.Delete(this.FileName);
 
-			FileStream ObjF=new FileStream(this.FileName,FileMode.CreateNew,FileAccess.ReadWrite,FileShare.ReadWrite);
-			StreamWriter ObjW=new StreamWriter(ObjF);
+			using (FileStream ObjF=new FileStream(this.FileName,FileMode.CreateNew,FileAccess.ReadWrite,FileShare.ReadWrite))
+			using (StreamWriter ObjW=new StreamWriter(ObjF))
+			{
+				WriteStart(ObjW,Title);
+				// The chart export is the only one that passes a chart type, so only it shows the
+				// "Type" line.
+				WriteTitlePart(ObjW,Title,ExportDate,From,To,ChartType);
+				WriteContent(ObjW,Header,Footer,ImageAddress, chartSize);
+				WriteEnd(ObjW);
 
-			WriteStart(ObjW,Title);
-			// The chart export is the only one that passes a chart type, so only it shows the
-			// "Type" line.
-			WriteTitlePart(ObjW,Title,ExportDate,From,To,ChartType);
-			WriteContent(ObjW,Header,Footer,ImageAddress, chartSize);
-			WriteEnd(ObjW);
-
-			ObjW.Close();
-			ObjF.Close();
+				ObjW.Close();
+				ObjF.Close();
+			}
 
 			CopyLogoToDest();
 		}
@@ -400,12 +405,11 @@ namespace CaldeNo.GHHTMLExporter
 
 		private void CopyLogoToDest()
 		{
-			// The embedded image is first saved as a JPEG in the startup folder, then copied to
-			// the page's folder, then deleted. Any file of this name in the startup folder is
-			// overwritten and then removed.
-			string FromLogo=Application.StartupPath + "\\PSLogo.jpg";
+			// The embedded image is first saved as a JPEG in a temporary file of its own, then
+			// copied to the page's folder, then deleted, so it never is the logo it replaces.
+			string FromLogo=System.IO.Path.Combine(System.IO.Path.GetTempPath(),System.IO.Path.GetRandomFileName());
 			string tLogo=this.LogoAddress;
-			//writing logo on Application.StartupPath
+			//writing logo to the temporary file
 			ResourceManager ResourceLogo=new ResourceManager("GHHTMLExporter.GHHTMLExporter",Assembly.GetExecutingAssembly());
 			Image img=(Image)(ResourceLogo.GetObject("PSLogo"));
 			// Saved through a stream, so the path is resolved as every other file path here.

@@ -183,17 +183,17 @@ namespace CaldeNo.GHMenuItem
 				hIcon=icon;
 			}
 
-			// A checked item replaces both icons with the radio or check image at the configured
-			// icon size.
+			// A checked item replaces both icons with the radio or check image, where one is set, at
+			// the configured icon size.
 			if (Checked)
 			{
 				if (RadioCheck)
 				{
-					hIcon = icon = new Icon(RadioIcon, iconSize);
+					if (RadioIcon!=null) hIcon = icon = new Icon(RadioIcon, iconSize);
 				}
 				else
 				{
-					hIcon = icon = new Icon(CheckedIcon, iconSize);
+					if (CheckedIcon!=null) hIcon = icon = new Icon(CheckedIcon, iconSize);
 				}					
 			}
 
@@ -237,7 +237,8 @@ namespace CaldeNo.GHMenuItem
 			{
 				// The highlight is the focus colour with HoverAlpha as opacity, so 0 shows only
 				// the border and 255 a solid fill.
-				e.Graphics.FillRectangle(new SolidBrush( Color.FromArgb (hoverAlpha, this.GraphicalObject.FocusBorderColor)),e.Bounds.X + colWidth, e.Bounds.Y,e.Bounds.Width + colWidth, e.Bounds.Height);
+				using (SolidBrush hoverBrush = new SolidBrush( Color.FromArgb (hoverAlpha, this.GraphicalObject.FocusBorderColor)))
+					e.Graphics.FillRectangle(hoverBrush,e.Bounds.X + colWidth, e.Bounds.Y,e.Bounds.Width + colWidth, e.Bounds.Height);
 				e.Graphics.DrawRectangle(graphicalObject.FocusBorderPen,e.Bounds.X + colWidth,e.Bounds.Y,e.Bounds.Width - 0.5f,e.Bounds.Height - 0.5f);	
 				
 				if ((hIcon!=null) && Parent.GetType().Name != "MainMenu")
@@ -251,9 +252,11 @@ namespace CaldeNo.GHMenuItem
 				if (Parent.GetType().Name =="MainMenu")
 				{
 					// On the menu bar a selected item gets a light grey line on its right edge.
-					e.Graphics.DrawLine(new Pen(new SolidBrush(Color.LightGray), 2.1f),e.Bounds.X + e.Bounds.Width+1,e.Bounds.Y+4,e.Bounds.X + e.Bounds.Width+1,e.Bounds.Y+e.Bounds.Height);
+					using (Pen edgePen = new Pen(Color.LightGray, 2.1f))
+						e.Graphics.DrawLine(edgePen,e.Bounds.X + e.Bounds.Width+1,e.Bounds.Y+4,e.Bounds.X + e.Bounds.Width+1,e.Bounds.Y+e.Bounds.Height);
 				}
-				e.Graphics.FillRectangle(new SolidBrush( Color.FromArgb (hoverAlpha, this.GraphicalObject.FocusBorderColor)),e.Bounds.X, e.Bounds.Y,e.Bounds.Width + colWidth -1, e.Bounds.Height - 1);
+				using (SolidBrush selectedBrush = new SolidBrush( Color.FromArgb (hoverAlpha, this.GraphicalObject.FocusBorderColor)))
+					e.Graphics.FillRectangle(selectedBrush,e.Bounds.X, e.Bounds.Y,e.Bounds.Width + colWidth -1, e.Bounds.Height - 1);
 				e.Graphics.DrawRectangle(graphicalObject.FocusBorderPen,e.Bounds.X,e.Bounds.Y,e.Bounds.Width - 1,e.Bounds.Height - 1);
 
 				if (hIcon!=null && Parent.GetType().Name != "MainMenu")
@@ -312,7 +315,7 @@ namespace CaldeNo.GHMenuItem
 				{
 					e.Graphics.DrawString(Text, itemFont, this.graphicalObject.BaseTextBrush, r, stringFormat);
 				}
-				if (Shortcut!=System.Windows.Forms.Shortcut.None && !IsParent)
+				if (Shortcut!=System.Windows.Forms.Shortcut.None && ShowShortcut && !IsParent)
 				{
 					System.Drawing.SizeF ssf = e.Graphics.MeasureString(ConvertShortCutToString(), itemFont);
 					// The shortcut is placed right-aligned, 10 pixels in from the right edge of
@@ -337,6 +340,8 @@ namespace CaldeNo.GHMenuItem
 				stringFormat.Alignment =StringAlignment.Center;
 				e.Graphics.DrawString(this.Text,itemFont,this.graphicalObject.BaseTextBrush,e.Bounds,stringFormat);
 			}
+			// A checked, radio or disabled icon is a copy made for this draw alone.
+			if (icon!=baseIcon) icon.Dispose();
 		}
 
 		/// <summary>
@@ -389,11 +394,11 @@ namespace CaldeNo.GHMenuItem
 			{
 				if (RadioCheck)
 				{
-					hIcon = icon = new Icon(RadioIcon, iconSize);
+					if (RadioIcon!=null) hIcon = icon = new Icon(RadioIcon, iconSize);
 				}
 				else
 				{
-					hIcon = icon = new Icon(CheckedIcon, iconSize);
+					if (CheckedIcon!=null) hIcon = icon = new Icon(CheckedIcon, iconSize);
 				}					
 			}
 
@@ -428,7 +433,8 @@ namespace CaldeNo.GHMenuItem
 
 			if ((e.State & DrawItemState.HotLight) == DrawItemState.HotLight)
 			{
-				e.Graphics.FillRectangle(new SolidBrush( Color.FromArgb (hoverAlpha, this.graphicalObject.FlatHoverColor)), e.Bounds.X + colWidth, e.Bounds.Y,e.Bounds.Width + colWidth, e.Bounds.Height);
+				using (SolidBrush hoverBrush = new SolidBrush( Color.FromArgb (hoverAlpha, this.graphicalObject.FlatHoverColor)))
+					e.Graphics.FillRectangle(hoverBrush, e.Bounds.X + colWidth, e.Bounds.Y,e.Bounds.Width + colWidth, e.Bounds.Height);
 				e.Graphics.DrawRectangle(graphicalObject.FocusBorderPen,e.Bounds.X + colWidth,e.Bounds.Y,e.Bounds.Width - 0.5f,e.Bounds.Height - 0.5f);	
 				if (hIcon!=null && Parent.GetType().Name !="MainMenu")
 				{
@@ -441,9 +447,11 @@ namespace CaldeNo.GHMenuItem
 				{
 					// On the menu bar the grey edge line is drawn on the left side, mirroring the
 					// normal layout.
-					e.Graphics.DrawLine(new Pen(new SolidBrush(Color.LightGray), 2.1f),e.Bounds.X -1,e.Bounds.Y+4,e.Bounds.X -1,e.Bounds.Y+e.Bounds.Height);
+					using (Pen edgePen = new Pen(Color.LightGray, 2.1f))
+						e.Graphics.DrawLine(edgePen,e.Bounds.X -1,e.Bounds.Y+4,e.Bounds.X -1,e.Bounds.Y+e.Bounds.Height);
 				}				
-				e.Graphics.FillRectangle(new SolidBrush( Color.FromArgb (hoverAlpha, this.GraphicalObject.FocusBorderColor)),e.Bounds.X, e.Bounds.Y,e.Bounds.Width + colWidth, e.Bounds.Height);
+				using (SolidBrush selectedBrush = new SolidBrush( Color.FromArgb (hoverAlpha, this.GraphicalObject.FocusBorderColor)))
+					e.Graphics.FillRectangle(selectedBrush,e.Bounds.X, e.Bounds.Y,e.Bounds.Width + colWidth, e.Bounds.Height);
 				e.Graphics.DrawRectangle(graphicalObject.FocusBorderPen,e.Bounds.X, e.Bounds.Y, e.Bounds.Width - 1, e.Bounds.Height - 1);
 				if (hIcon!=null && Parent.GetType().Name != "MainMenu")
 				{
@@ -497,7 +505,7 @@ namespace CaldeNo.GHMenuItem
 				{
 					e.Graphics.DrawString(Text, itemFont, this.graphicalObject.BaseTextBrush, r, stringFormat);
 				}
-				if (Shortcut!=System.Windows.Forms.Shortcut.None && !IsParent)
+				if (Shortcut!=System.Windows.Forms.Shortcut.None && ShowShortcut && !IsParent)
 				{
 					System.Drawing.SizeF ssf = e.Graphics.MeasureString(ConvertShortCutToString(), itemFont);
 					stringFormat.Alignment = StringAlignment.Far;
@@ -522,6 +530,8 @@ namespace CaldeNo.GHMenuItem
 				stringFormat.Alignment =StringAlignment.Center;
 				e.Graphics.DrawString(this.Text,itemFont,this.graphicalObject.BaseTextBrush,e.Bounds,stringFormat);
 			}
+			// A checked, radio or disabled icon is a copy made for this draw alone.
+			if (icon!=baseIcon) icon.Dispose();
 		}
 
 		/// <summary>

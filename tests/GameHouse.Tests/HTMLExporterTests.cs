@@ -65,6 +65,24 @@ namespace GameHouse.Tests
 		}
 
 		[Fact]
+		public void ExportToTheDefaultFileInTheStartupFolderKeepsItsLogo()
+		{
+			GHHTMLExporter startup = new GHHTMLExporter();
+			string logo = Path.Combine(System.Windows.Forms.Application.StartupPath, "PSLogo.jpg");
+
+			try
+			{
+				startup.ExportSearchResults("Found", "today", new string[,] { { "Client" } });
+				Assert.True(File.Exists(logo));
+			}
+			finally
+			{
+				File.Delete(logo);
+				File.Delete(startup.FileName);
+			}
+		}
+
+		[Fact]
 		public void ExportGamesChartDefaultsTheChartSizeAndShowsNoType()
 		{
 			exporter.ExportGamesChart("Games", "", "June", "today", "chart.png", "Top", "", new ChartSize());

@@ -26,6 +26,14 @@ namespace GameHouse.Tests
 			return item;
 		}
 
+		private static Bitmap Drawn(ProbeItem item)
+		{
+			Bitmap surface = new Bitmap(200, 24);
+			using (Graphics g = Graphics.FromImage(surface))
+				item.Draw(new DrawItemEventArgs(g, item.Font, new Rectangle(0, 0, 200, 24), 0, DrawItemState.None));
+			return surface;
+		}
+
 		[Fact]
 		public void MeasuresBarItemsDropDownItemsAndSeparators()
 		{
@@ -60,6 +68,7 @@ namespace GameHouse.Tests
 			GHGraphicalObject shared = new GHGraphicalObject();
 			ProbeItem item = Item("Open", shared);
 			item.Shortcut = Shortcut.CtrlO;
+			item.Checked = true;
 			ContextMenu menu = new ContextMenu(new MenuItem[] { item, Item("-", shared) });
 			menu.RightToLeft = direction;
 			Color flat = shared.FlatBaseColor;
@@ -76,6 +85,25 @@ namespace GameHouse.Tests
 			Assert.Equal(LinearGradientMode.Vertical, shared.GradientMode);
 			Assert.Equal(flat, shared.FlatBaseColor);
 			Assert.Equal(0, notified);
+		}
+
+		[Theory]
+		[InlineData(RightToLeft.No)]
+		[InlineData(RightToLeft.Yes)]
+		public void AShortcutThatIsNotShownIsNotDrawn(RightToLeft direction)
+		{
+			GHGraphicalObject shared = new GHGraphicalObject();
+			ProbeItem hidden = Item("Open", shared);
+			hidden.Shortcut = Shortcut.CtrlO;
+			hidden.ShowShortcut = false;
+			ProbeItem plain = Item("Open", shared);
+			new ContextMenu(new MenuItem[] { hidden, plain }).RightToLeft = direction;
+
+			using (Bitmap withShortcut = Drawn(hidden))
+			using (Bitmap without = Drawn(plain))
+				for (int x = 0; x < 200; x++)
+					for (int y = 0; y < 24; y++)
+						Assert.Equal(without.GetPixel(x, y), withShortcut.GetPixel(x, y));
 		}
 	}
 }
