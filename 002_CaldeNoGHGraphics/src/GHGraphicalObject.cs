@@ -281,6 +281,9 @@ namespace CaldeNo.GHGraphics
         /// </summary>
         public void RefreshBrushes(Rectangle BrushRectangle)
         {
+            // The brushes and pens of the previous refresh are released before they are replaced.
+            foreach (IDisposable previous in new IDisposable[] { FlatBaseBrushOBJ, FlatHoverBrushOBJ, FlatHoverDownBrushOBJ, FlatDownBrushOBJ, BaseTextBrushOBJ, HoverTextBrushOBJ, DisabledTextBrushOBJ, BaseBorderPenOBJ, FocusBorderPenOBJ, DisabledBorderPenOBJ, BaseBrushOBJ, HoverBrushOBJ, DownBrushOBJ, HoverDownBrushOBJ })
+                if (previous != null) previous.Dispose();
             this.FlatBaseBrushOBJ = new SolidBrush(this.FlatBaseColor);
             this.FlatHoverBrushOBJ = new SolidBrush(this.FlatHoverColor);
             this.FlatHoverDownBrushOBJ = new SolidBrush(this.FlatHoverDownColor);

@@ -56,6 +56,11 @@ namespace CaretBlink
         /// without it, open programs may keep the old behaviour.
         /// </summary>
         private const int SPIF_SENDCHANGE = 0x2;
+        /// <summary>
+        /// Passed with SPIF_SENDCHANGE so that the setting is also written to the user profile and
+        /// stays after the user logs off.
+        /// </summary>
+        private const int SPIF_UPDATEINIFILE = 0x1;
         #endregion
         #endregion
 
@@ -125,8 +130,8 @@ namespace CaretBlink
 
         private void ApplySettings()
         {
-            SystemParametersInfo(SPI_SETKEYBOARDDELAY, (short)(repeatDelayTrackBar.Maximum - repeatDelayTrackBar.Value), 0, SPIF_SENDCHANGE);
-            SystemParametersInfo(SPI_SETKEYBOARDSPEED, (short)repeatRateTrackBar.Value, 0, SPIF_SENDCHANGE);
+            SystemParametersInfo(SPI_SETKEYBOARDDELAY, (short)(repeatDelayTrackBar.Maximum - repeatDelayTrackBar.Value), 0, SPIF_UPDATEINIFILE | SPIF_SENDCHANGE);
+            SystemParametersInfo(SPI_SETKEYBOARDSPEED, (short)repeatRateTrackBar.Value, 0, SPIF_UPDATEINIFILE | SPIF_SENDCHANGE);
         }
 
         private void okButton_Click(object sender, System.EventArgs e)

@@ -59,6 +59,10 @@ namespace GHMouseSettings
 		/// Broadcasts the setting change so running windows pick up the new speed.
 		/// </summary>
 		private const int SPIF_SENDWININICHANGE = 0x0002;
+		/// <summary>
+		/// Writes the new speed to the user profile, so it stays after the user logs off.
+		/// </summary>
+		private const int SPIF_UPDATEINIFILE = 0x0001;
 			
 		// this holds instances of controls created at design time and is used to clear resources.
 		private System.ComponentModel.IContainer components;
@@ -508,16 +512,16 @@ namespace GHMouseSettings
 				m_MSpeed = 20;
 
 			// NEW INFO: lpMouseSpeed   holding new mouse speed
-			if (!SetSystemParametersInfo(SPI_SETMOUSESPEED, 0, m_MSpeed, SPIF_SENDWININICHANGE))
+			if (!SetSystemParametersInfo(SPI_SETMOUSESPEED, 0, m_MSpeed, SPIF_UPDATEINIFILE | SPIF_SENDWININICHANGE))
 				throw new SystemException(Marshal.GetLastWin32Error().ToString());
 		}
 
 		// saves the mouse speed and closes the program
 		private void btnOK_Click(object sender, System.EventArgs e)
 		{
-			// Slider 0 doubles to 0 and is raised to 1 in SetMouseSpeed. If the call throws, Close
-			// is never reached and the dialog stays open.
-			SetMouseSpeed(tbPointerSpeed.Value * 2);
+			// Only a change not yet applied is saved. Slider 0 doubles to 0 and is raised to 1 in
+			// SetMouseSpeed. If the call throws, Close is never reached and the dialog stays open.
+			if (btnApply.Enabled) SetMouseSpeed(tbPointerSpeed.Value * 2);
 			this.Close();
 		}
 
@@ -545,8 +549,8 @@ namespace GHMouseSettings
 		private void frmMain_Load(object sender, System.EventArgs e)
 		{	
 			// The slider keeps its default range of 0 to 10 and holds half the system speed, which
-			// runs 1 to 20. Integer division drops odd values: a speed of 15 shows as 7 and is
-			// saved back as 14.
+			// runs 1 to 20. Integer division drops odd values: a speed of 15 shows as 7, and is
+			// saved back as 14 only once the slider has moved.
 			tbPointerSpeed.Value = GetMouseSpeed() / 2;
 			// Setting Value above raises ValueChanged, which enables Apply, so it must be disabled
 			// again after that line.

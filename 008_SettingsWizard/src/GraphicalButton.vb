@@ -222,7 +222,7 @@ Partial Public Class GraphicalButton
                 If Me.Enabled Then
                     pevent.Graphics.DrawString(MyBase.Text, MyBase.Font, m_graphicalObject.HoverTextBrush, New RectangleF(location, buttonTextSize), sf)
                 Else
-                    pevent.Graphics.DrawString(MyBase.Text, MyBase.Font, New SolidBrush(SystemColors.GrayText), New RectangleF(location, buttonTextSize), sf)
+                    pevent.Graphics.DrawString(MyBase.Text, MyBase.Font, SystemBrushes.GrayText, New RectangleF(location, buttonTextSize), sf)
                 End If
                 ' draw down state
             ElseIf (m_CurrentState = GHButtonStateEnum.DownState) Then
@@ -250,6 +250,7 @@ Partial Public Class GraphicalButton
         If Not (m_buttonIcon Is Nothing) Then
             pevent.Graphics.DrawIcon(m_buttonIcon, CInt(iconPoint.X), CInt(iconPoint.Y))
         End If
+        sf.Dispose()
     End Sub
 
 

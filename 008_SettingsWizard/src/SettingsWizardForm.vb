@@ -160,9 +160,12 @@ Partial Public Class SettingsWizardForm
         proc = New PasswordPromptDialog
         If Not txtAdminPassword.Text = String.Empty Then
             If proc.Login(txtAdminName.Text, txtAdminPassword.Text) = Windows.Forms.DialogResult.Cancel Then
+                query.Dispose()
+                proc.Dispose()
                 Return False
             End If
         End If
+        proc.Dispose()
 
         'Games
         query.RunAdapter("SELECT * FROM Games", "Games")
@@ -241,6 +244,7 @@ Partial Public Class SettingsWizardForm
         'Games
         cmd = New OleDbCommand("DELETE * FROM Games", Globals.Connection)
         cmd.ExecuteNonQuery()
+        cmd.Dispose()
 
         query.RunAdapter("SELECT * FROM Games", "Games")
         Dim i As Integer
@@ -344,7 +348,7 @@ Partial Public Class SettingsWizardForm
                     txtAdminName.Focus()
                     Exit Sub
                 End If
-                If txtAdminPassword.Text.ToLower = txtAdminPasswordConfirm.Text.ToLower Then
+                If txtAdminPassword.Text = txtAdminPasswordConfirm.Text Then
                     If txtAdminPassword.Text = String.Empty Then
                         If MessageBoxHelper.ShowMessage(Globals.msg("EmptyPassword"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, Globals.msg("EmptyPasswordCaption")) = Windows.Forms.DialogResult.No Then
                             txtAdminPassword.Focus()
