@@ -37,7 +37,7 @@ namespace Audio
 		private const uint GetLineControlsOneByType = 2;
 		private const uint GetControlDetailsValue = 0;
 		/// <summary>
-		/// Name lengths in characters; they match the SizeConst values in the marshalled structs.
+		/// Name lengths in characters; they size the name fields of the marshalled structs.
 		/// </summary>
 		private const int ShortNameLength = 0x10;
 		private const int LongNameLength = 0x40;
@@ -154,9 +154,9 @@ namespace Audio
 			public uint ChannelCount;
 			public uint ConnectionCount;
 			public uint ControlCount;
-			[MarshalAs(UnmanagedType.ByValTStr, SizeConst = 16)]
+			[MarshalAs(UnmanagedType.ByValTStr, SizeConst = ShortNameLength)]
 			public string ShortName;
-			[MarshalAs(UnmanagedType.ByValTStr, SizeConst = 64)]
+			[MarshalAs(UnmanagedType.ByValTStr, SizeConst = LongNameLength)]
 			public string Name;
 		}
 
@@ -196,9 +196,9 @@ namespace Audio
 			/// buffers: a string field at these offsets can't load in a 64-bit process.
 			/// </summary>
 			[FieldOffset(20)]
-			public fixed byte ShortName[16];
+			public fixed byte ShortName[ShortNameLength];
 			[FieldOffset(36)]
-			public fixed byte LongName[64];
+			public fixed byte LongName[LongNameLength];
 			[FieldOffset(100)]
 			public MixerRange RangeData;
 			[FieldOffset(100)]

@@ -17,7 +17,7 @@ namespace Errors
 		{
 			// Rejects any non-string on insert; a null value throws NullReferenceException here
 			// instead of ArgumentException.
-			if (value.GetType() != Type.GetType("System.String"))
+			if (value.GetType() != typeof(string))
 			{
 				throw new ArgumentException("Value must be of type String.", "value");
 			}

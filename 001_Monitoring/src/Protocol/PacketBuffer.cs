@@ -25,9 +25,9 @@ namespace Protocol
 			// Header fields are set before Build so it sees complete values.
 			headerSize = HeaderLength;
 			flags = 0;
-			sequence = ushort.Parse("0");
-			command = ushort.Parse("45");
-			checksum = ushort.Parse("0");
+			sequence = 0;
+			command = 45;
+			checksum = 0;
 			payload = new byte[PayloadCapacity];
 			for (int index = 0; index < payload.Length; index++)
 			{
