@@ -51,8 +51,8 @@ namespace CaldeNo.GHHTMLExporter
 
 		private string _TablePrivateHeaderFontName="Times New Roman";
 		private int _TablePrivateHeaderFontSize=4;
-		private string _TablePrivateHeaderFontIndex="Times New Roman";
-		private int _TablePrivateHeaderFontSizeIndex=4;
+		private string _TablePrivateTitleFontName="Times New Roman";
+		private int _TablePrivateTitleFontSize=4;
 
 		#region Components Constructor
 		public GHHTMLExporter()
@@ -745,12 +745,11 @@ namespace CaldeNo.GHHTMLExporter
 		{
 			get
 			{
-				// This property is backed by the field named _TablePrivateHeaderFontIndex.
-				return this._TablePrivateHeaderFontIndex;
+				return this._TablePrivateTitleFontName;
 			}
 			set
 			{
-				this._TablePrivateHeaderFontIndex=value;
+				this._TablePrivateTitleFontName=value;
 			}
 		}
 
@@ -761,12 +760,11 @@ namespace CaldeNo.GHHTMLExporter
 		{
 			get
 			{
-				// This property is backed by _TablePrivateHeaderFontSizeIndex.
-				return _TablePrivateHeaderFontSizeIndex;
+				return _TablePrivateTitleFontSize;
 			}
 			set
 			{
-				_TablePrivateHeaderFontSizeIndex=value;
+				_TablePrivateTitleFontSize=value;
 			}
 		}
 		#endregion
