@@ -100,8 +100,8 @@ namespace CaldeNo.GHMenuItem
 		{
 			// Save the two shared settings this draw overrides; they are put back after drawing so
 			// other users of the same object keep their own gradient and flat colour.
-			LinearGradientMode tx = graphicalObject.GradientMode;
-			Color ty = graphicalObject.FlatBaseColor;
+			LinearGradientMode savedGradientMode = graphicalObject.GradientMode;
+			Color savedFlatBaseColor = graphicalObject.FlatBaseColor;
             // Events stay suppressed while the temporary settings are applied and restored, and
             // resume only after both values are put back.
             GraphicalObject.SuppressEvents();
@@ -132,8 +132,8 @@ namespace CaldeNo.GHMenuItem
 					OnDrawItemRow(e);
 				}
 			}
-			graphicalObject.FlatBaseColor = ty;
-			graphicalObject.GradientMode = tx;
+			graphicalObject.FlatBaseColor = savedFlatBaseColor;
+			graphicalObject.GradientMode = savedGradientMode;
             GraphicalObject.ResumeEvents();
 		}
 
@@ -317,11 +317,11 @@ namespace CaldeNo.GHMenuItem
 				}
 				if (Shortcut!=System.Windows.Forms.Shortcut.None && ShowShortcut && !IsParent)
 				{
-					System.Drawing.SizeF ssf = e.Graphics.MeasureString(ConvertShortCutToString(), itemFont);
+					System.Drawing.SizeF shortcutSize = e.Graphics.MeasureString(ConvertShortCutToString(), itemFont);
 					// The shortcut is placed right-aligned, 10 pixels in from the right edge of
 					// the row.
-					r.X = (int)(e.Bounds.Width - ssf.Width - 10);
-					r.Width = (int)ssf.Width + 1;
+					r.X = (int)(e.Bounds.Width - shortcutSize.Width - 10);
+					r.Width = (int)shortcutSize.Width + 1;
 					stringFormat.Alignment = StringAlignment.Far;
 					graphicalObject.RefreshBrushes(r);
 					if (Enabled==false)
@@ -507,12 +507,12 @@ namespace CaldeNo.GHMenuItem
 				}
 				if (Shortcut!=System.Windows.Forms.Shortcut.None && ShowShortcut && !IsParent)
 				{
-					System.Drawing.SizeF ssf = e.Graphics.MeasureString(ConvertShortCutToString(), itemFont);
+					System.Drawing.SizeF shortcutSize = e.Graphics.MeasureString(ConvertShortCutToString(), itemFont);
 					stringFormat.Alignment = StringAlignment.Far;
 					// The shortcut sits on the left, 5 pixels in, with width for its measured text
 					// plus 10 pixels of padding.
 					r.X = e.Bounds.X + 5;
-					r.Width = (int)(ssf.Width + 10) + 1;
+					r.Width = (int)(shortcutSize.Width + 10) + 1;
 					graphicalObject.RefreshBrushes(r);
 				
 					if (Enabled==false)
