@@ -18,7 +18,7 @@ namespace GHMouseSettings
 		private System.Windows.Forms.PictureBox pbLocation;
 		private System.Windows.Forms.CheckBox cbHide;
 		private System.Windows.Forms.PictureBox pbHide;
-		private System.Windows.Forms.Label lblLobg;
+		private System.Windows.Forms.Label lblLong;
 		private System.Windows.Forms.Label lblShort;
 		private System.Windows.Forms.TrackBar trackBar1;
 		private System.Windows.Forms.PictureBox pbTrails;
@@ -105,7 +105,7 @@ namespace GHMouseSettings
             this.pbLocation = new System.Windows.Forms.PictureBox();
             this.cbHide = new System.Windows.Forms.CheckBox();
             this.pbHide = new System.Windows.Forms.PictureBox();
-            this.lblLobg = new System.Windows.Forms.Label();
+            this.lblLong = new System.Windows.Forms.Label();
             this.lblShort = new System.Windows.Forms.Label();
             this.trackBar1 = new System.Windows.Forms.TrackBar();
             this.pbTrails = new System.Windows.Forms.PictureBox();
@@ -170,7 +170,7 @@ namespace GHMouseSettings
             this.gbVisibility.Controls.Add(this.pbLocation);
             this.gbVisibility.Controls.Add(this.cbHide);
             this.gbVisibility.Controls.Add(this.pbHide);
-            this.gbVisibility.Controls.Add(this.lblLobg);
+            this.gbVisibility.Controls.Add(this.lblLong);
             this.gbVisibility.Controls.Add(this.lblShort);
             this.gbVisibility.Controls.Add(this.trackBar1);
             this.gbVisibility.Controls.Add(this.pbTrails);
@@ -223,16 +223,16 @@ namespace GHMouseSettings
             this.pbHide.TabIndex = 11;
             this.pbHide.TabStop = false;
             // 
-            // lblLobg
+            // lblLong
             // 
-            this.lblLobg.AutoSize = true;
-            this.lblLobg.Enabled = false;
-            this.lblLobg.FlatStyle = System.Windows.Forms.FlatStyle.System;
-            this.lblLobg.Location = new System.Drawing.Point(229, 51);
-            this.lblLobg.Name = "lblLobg";
-            this.lblLobg.Size = new System.Drawing.Size(29, 16);
-            this.lblLobg.TabIndex = 10;
-            this.lblLobg.Text = "Long";
+            this.lblLong.AutoSize = true;
+            this.lblLong.Enabled = false;
+            this.lblLong.FlatStyle = System.Windows.Forms.FlatStyle.System;
+            this.lblLong.Location = new System.Drawing.Point(229, 51);
+            this.lblLong.Name = "lblLong";
+            this.lblLong.Size = new System.Drawing.Size(29, 16);
+            this.lblLong.TabIndex = 10;
+            this.lblLong.Text = "Long";
             // 
             // lblShort
             // 
