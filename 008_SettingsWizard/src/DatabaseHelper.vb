@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports mmb = System.Windows.Forms
 Partial Public Class DatabaseHelper
     Implements IDisposable
     Public Delegate Sub RowChangedHandler(ByVal sender As Object)

@@ -1,5 +1,4 @@
 Imports CaldeNo.GHGraphics
-Imports mmb = System.Windows.Forms
 Public Class MessageBoxHelper
     Inherits System.ComponentModel.Component
     Implements IGHGraphicalControl
@@ -63,7 +62,7 @@ Public Class MessageBoxHelper
                 results = New DialogResult() {DialogResult.OK}
         End Select
 
-        Dim frm As New mmb.Form
+        Dim frm As New Form
         frm.Text = caption
         frm.FormBorderStyle = FormBorderStyle.FixedDialog
         frm.StartPosition = FormStartPosition.CenterScreen
