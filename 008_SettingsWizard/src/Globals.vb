@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 Module Globals
 
     ''' <summary>
-    ''' It starts as Mode.Default, the zero value, until assigned.
+    ''' It starts as Mode.English, the zero value, until assigned.
     ''' </summary>
     Public CurrentMode As Mode
     Public Connection As OleDbConnection
@@ -39,8 +39,8 @@ Module Globals
     End Sub
 
     Public Enum Mode As Integer
-        [Default] = 0
-        Alternate = 1
+        English = 0
+        Persian = 1
     End Enum
 
 End Module

@@ -15,9 +15,9 @@ Partial Class SettingsWizardForm
     Friend WithEvents AddButton As System.Windows.Forms.Button
     Friend WithEvents TypeLabel As System.Windows.Forms.Label
     Friend WithEvents TypeColumn As System.Windows.Forms.ColumnHeader
-    Friend WithEvents RemoveButton As System.Windows.Forms.Button
+    Friend WithEvents btnRemoveGame As System.Windows.Forms.Button
     Friend WithEvents CanvasObject As CaldeNo.GHGraphics.GHGraphicalObject
-    Friend WithEvents ItemListView As System.Windows.Forms.ListView
+    Friend WithEvents lvwGames As System.Windows.Forms.ListView
     Friend WithEvents InfoLabel As System.Windows.Forms.Label
     Friend WithEvents HelpLinkLabel As System.Windows.Forms.LinkLabel
     Friend WithEvents SummaryLabel As System.Windows.Forms.Label
@@ -75,9 +75,9 @@ Partial Class SettingsWizardForm
     Friend WithEvents SecondaryLabel As System.Windows.Forms.Label
     Friend WithEvents TertiaryLabel As System.Windows.Forms.Label
     Friend WithEvents FootnoteLabel As System.Windows.Forms.Label
-    Friend WithEvents SearchTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents txtMonetaryUnitSign As System.Windows.Forms.TextBox
     Friend WithEvents FilterTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents EnabledRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbHijri As System.Windows.Forms.RadioButton
     Friend WithEvents ExtraLabel As System.Windows.Forms.Label
     Friend WithEvents SpacerLabel As System.Windows.Forms.Label
     Friend WithEvents InnerPanel As System.Windows.Forms.Panel
@@ -99,7 +99,7 @@ Partial Class SettingsWizardForm
     Public Sub New()
         SettingsStore = New MessageBoxHelper()
         System.Windows.Forms.Application.EnableVisualStyles()
-        If Globals.CurrentMode = Globals.Mode.Default Then
+        If Globals.CurrentMode = Globals.Mode.English Then
             System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo("en-US")
         Else
             System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo("fa-IR")
@@ -122,10 +122,10 @@ Partial Class SettingsWizardForm
         Me.SummaryLabel = New System.Windows.Forms.Label()
         Me.ApplyButton = New System.Windows.Forms.Button()
         Me.FirstLabel = New System.Windows.Forms.Label()
-        Me.SearchTextBox = New System.Windows.Forms.TextBox()
+        Me.txtMonetaryUnitSign = New System.Windows.Forms.TextBox()
         Me.OptionsGroupBox = New System.Windows.Forms.GroupBox()
         Me.rdbGregorian = New System.Windows.Forms.RadioButton()
-        Me.EnabledRadioButton = New System.Windows.Forms.RadioButton()
+        Me.rdbHijri = New System.Windows.Forms.RadioButton()
         Me.UserLabel = New System.Windows.Forms.Label()
         Me.txtAdminName = New System.Windows.Forms.TextBox()
         Me.PasswordLabel = New System.Windows.Forms.Label()
@@ -137,7 +137,7 @@ Partial Class SettingsWizardForm
         Me.RefreshButton = New System.Windows.Forms.Button()
         Me.ThirdLabel = New System.Windows.Forms.Label()
         Me.txtPort = New System.Windows.Forms.TextBox()
-        Me.ItemListView = New System.Windows.Forms.ListView()
+        Me.lvwGames = New System.Windows.Forms.ListView()
         Me.NameColumn = New System.Windows.Forms.ColumnHeader()
         Me.ValueColumn = New System.Windows.Forms.ColumnHeader()
         Me.SizeColumn = New System.Windows.Forms.ColumnHeader()
@@ -145,7 +145,7 @@ Partial Class SettingsWizardForm
         Me.StatusColumn = New System.Windows.Forms.ColumnHeader()
         Me.AddButton = New System.Windows.Forms.Button()
         Me.btnEditGame = New System.Windows.Forms.Button()
-        Me.RemoveButton = New System.Windows.Forms.Button()
+        Me.btnRemoveGame = New System.Windows.Forms.Button()
         Me.HelpLinkLabel = New System.Windows.Forms.LinkLabel()
         Me.lvwTimeLimits = New System.Windows.Forms.ListView()
         Me.KeyColumn = New System.Windows.Forms.ColumnHeader()
@@ -198,7 +198,7 @@ Partial Class SettingsWizardForm
         'pnlStep2
         '
         Me.pnlStep2.Controls.Add(Me.FirstLabel)
-        Me.pnlStep2.Controls.Add(Me.SearchTextBox)
+        Me.pnlStep2.Controls.Add(Me.txtMonetaryUnitSign)
         Me.pnlStep2.Controls.Add(Me.OptionsGroupBox)
         Me.pnlStep2.Location = New System.Drawing.Point(0, 56)
         Me.pnlStep2.Name = "pnlStep2"
@@ -232,10 +232,10 @@ Partial Class SettingsWizardForm
         '
         'pnlStep5
         '
-        Me.pnlStep5.Controls.Add(Me.ItemListView)
+        Me.pnlStep5.Controls.Add(Me.lvwGames)
         Me.pnlStep5.Controls.Add(Me.AddButton)
         Me.pnlStep5.Controls.Add(Me.btnEditGame)
-        Me.pnlStep5.Controls.Add(Me.RemoveButton)
+        Me.pnlStep5.Controls.Add(Me.btnRemoveGame)
         Me.pnlStep5.Controls.Add(Me.HelpLinkLabel)
         Me.pnlStep5.Location = New System.Drawing.Point(0, 56)
         Me.pnlStep5.Name = "pnlStep5"
@@ -292,16 +292,16 @@ Partial Class SettingsWizardForm
         Me.FirstLabel.Size = New System.Drawing.Size(140, 16)
         Me.FirstLabel.Text = "Monetary unit sign:"
         '
-        'SearchTextBox
+        'txtMonetaryUnitSign
         '
-        Me.SearchTextBox.Location = New System.Drawing.Point(170, 24)
-        Me.SearchTextBox.Name = "SearchTextBox"
-        Me.SearchTextBox.Size = New System.Drawing.Size(120, 20)
+        Me.txtMonetaryUnitSign.Location = New System.Drawing.Point(170, 24)
+        Me.txtMonetaryUnitSign.Name = "txtMonetaryUnitSign"
+        Me.txtMonetaryUnitSign.Size = New System.Drawing.Size(120, 20)
         '
         'OptionsGroupBox
         '
         Me.OptionsGroupBox.Controls.Add(Me.rdbGregorian)
-        Me.OptionsGroupBox.Controls.Add(Me.EnabledRadioButton)
+        Me.OptionsGroupBox.Controls.Add(Me.rdbHijri)
         Me.OptionsGroupBox.Location = New System.Drawing.Point(24, 64)
         Me.OptionsGroupBox.Name = "OptionsGroupBox"
         Me.OptionsGroupBox.Size = New System.Drawing.Size(266, 80)
@@ -314,12 +314,12 @@ Partial Class SettingsWizardForm
         Me.rdbGregorian.Size = New System.Drawing.Size(200, 20)
         Me.rdbGregorian.Text = "Gregorian"
         '
-        'EnabledRadioButton
+        'rdbHijri
         '
-        Me.EnabledRadioButton.Location = New System.Drawing.Point(16, 48)
-        Me.EnabledRadioButton.Name = "EnabledRadioButton"
-        Me.EnabledRadioButton.Size = New System.Drawing.Size(200, 20)
-        Me.EnabledRadioButton.Text = "Hijri"
+        Me.rdbHijri.Location = New System.Drawing.Point(16, 48)
+        Me.rdbHijri.Name = "rdbHijri"
+        Me.rdbHijri.Size = New System.Drawing.Size(200, 20)
+        Me.rdbHijri.Text = "Hijri"
         '
         'UserLabel
         '
@@ -396,17 +396,17 @@ Partial Class SettingsWizardForm
         Me.txtPort.Name = "txtPort"
         Me.txtPort.Size = New System.Drawing.Size(80, 20)
         '
-        'ItemListView
+        'lvwGames
         '
-        Me.ItemListView.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.NameColumn, Me.ValueColumn, Me.SizeColumn, Me.TypeColumn, Me.StatusColumn})
-        Me.ItemListView.FullRowSelect = True
-        Me.ItemListView.HideSelection = False
-        Me.ItemListView.Location = New System.Drawing.Point(24, 16)
-        Me.ItemListView.MultiSelect = False
-        Me.ItemListView.Name = "ItemListView"
-        Me.ItemListView.Size = New System.Drawing.Size(380, 230)
-        Me.ItemListView.View = System.Windows.Forms.View.Details
-        AddHandler Me.ItemListView.SelectedIndexChanged, AddressOf Me.UpdateGameButtons
+        Me.lvwGames.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.NameColumn, Me.ValueColumn, Me.SizeColumn, Me.TypeColumn, Me.StatusColumn})
+        Me.lvwGames.FullRowSelect = True
+        Me.lvwGames.HideSelection = False
+        Me.lvwGames.Location = New System.Drawing.Point(24, 16)
+        Me.lvwGames.MultiSelect = False
+        Me.lvwGames.Name = "lvwGames"
+        Me.lvwGames.Size = New System.Drawing.Size(380, 230)
+        Me.lvwGames.View = System.Windows.Forms.View.Details
+        AddHandler Me.lvwGames.SelectedIndexChanged, AddressOf Me.UpdateGameButtons
         '
         'NameColumn
         '
@@ -450,14 +450,14 @@ Partial Class SettingsWizardForm
         Me.btnEditGame.Text = "Edit..."
         AddHandler Me.btnEditGame.Click, AddressOf Me.EditGame
         '
-        'RemoveButton
+        'btnRemoveGame
         '
-        Me.RemoveButton.Enabled = False
-        Me.RemoveButton.Location = New System.Drawing.Point(414, 74)
-        Me.RemoveButton.Name = "RemoveButton"
-        Me.RemoveButton.Size = New System.Drawing.Size(80, 23)
-        Me.RemoveButton.Text = "Remove"
-        AddHandler Me.RemoveButton.Click, AddressOf Me.RemoveSelectedGame
+        Me.btnRemoveGame.Enabled = False
+        Me.btnRemoveGame.Location = New System.Drawing.Point(414, 74)
+        Me.btnRemoveGame.Name = "btnRemoveGame"
+        Me.btnRemoveGame.Size = New System.Drawing.Size(80, 23)
+        Me.btnRemoveGame.Text = "Remove"
+        AddHandler Me.btnRemoveGame.Click, AddressOf Me.RemoveSelectedGame
         '
         'HelpLinkLabel
         '

@@ -131,7 +131,7 @@ Partial Public Class SettingsWizardForm
 
     Private Function LoadSettings() As Boolean
         Dim query As DatabaseHelper
-        Dim proc As PasswordPromptDialog
+        Dim passwordPrompt As PasswordPromptDialog
         query = New DatabaseHelper(Globals.Connection)
         'General Settings
         query.RunAdapter("SELECT * FROM GeneralSettings", "GeneralSettings")
@@ -140,12 +140,12 @@ Partial Public Class SettingsWizardForm
         cbxServerIPs.SelectedIndex = 0
 
         txtPort.Text = query.QueryResult.Tables(0).Rows(0)("ServerPort")
-        SearchTextBox.Text = query.QueryResult.Tables(0).Rows(0)("MonetaryUnitSign")
+        txtMonetaryUnitSign.Text = query.QueryResult.Tables(0).Rows(0)("MonetaryUnitSign")
 
         If query.QueryResult.Tables(0).Rows(0)("CalendarType") = CalendarType.Gregorian Then
             rdbGregorian.Checked = True
         Else
-            EnabledRadioButton.Checked = True
+            rdbHijri.Checked = True
         End If
         query.RunAdapter("SELECT * FROM ClientSkin", "ClientSkin")
         If query.QueryResult.Tables(0).Rows.Count > 0 Then
@@ -157,15 +157,15 @@ Partial Public Class SettingsWizardForm
         txtAdminName.Text = New StringCipher().ScramblePlusBase64Decode(query.QueryResult.Tables(0).Rows(0)("UserName"))
         txtAdminPassword.Text = New StringCipher().ScramblePlusBase64Decode(query.QueryResult.Tables(0).Rows(0)("AccountPassword"))
         txtAdminPasswordConfirm.Text = txtAdminPassword.Text
-        proc = New PasswordPromptDialog
+        passwordPrompt = New PasswordPromptDialog
         If Not txtAdminPassword.Text = String.Empty Then
-            If proc.Login(txtAdminName.Text, txtAdminPassword.Text) = Windows.Forms.DialogResult.Cancel Then
+            If passwordPrompt.Login(txtAdminName.Text, txtAdminPassword.Text) = Windows.Forms.DialogResult.Cancel Then
                 query.Dispose()
-                proc.Dispose()
+                passwordPrompt.Dispose()
                 Return False
             End If
         End If
-        proc.Dispose()
+        passwordPrompt.Dispose()
 
         'Games
         query.RunAdapter("SELECT * FROM Games", "Games")
@@ -175,7 +175,7 @@ Partial Public Class SettingsWizardForm
             lvi.SubItems.Add(query.QueryResult.Tables(0).Rows(i)("WorkingDirectory"))
             lvi.SubItems.Add(query.QueryResult.Tables(0).Rows(i)("Arguments"))
             lvi.SubItems.Add(query.QueryResult.Tables(0).Rows(i)("ImageAddress"))
-            ItemListView.Items.Add(lvi)
+            lvwGames.Items.Add(lvi)
 
         Next
 
@@ -206,8 +206,8 @@ Partial Public Class SettingsWizardForm
         query.RunAdapter("SELECT * FROM GeneralSettings", "GeneralSettings")
         query.QueryResult.Tables(0).Rows(0)("ServerIP") = cbxServerIPs.Text
         query.QueryResult.Tables(0).Rows(0)("ServerPort") = txtPort.Text
-        query.QueryResult.Tables(0).Rows(0)("MonetaryUnitSign") = SearchTextBox.Text
-        If EnabledRadioButton.Checked Then
+        query.QueryResult.Tables(0).Rows(0)("MonetaryUnitSign") = txtMonetaryUnitSign.Text
+        If rdbHijri.Checked Then
             query.QueryResult.Tables(0).Rows(0)("CalendarType") = CalendarType.Hijri
         Else
             query.QueryResult.Tables(0).Rows(0)("CalendarType") = CalendarType.Gregorian
@@ -248,10 +248,10 @@ Partial Public Class SettingsWizardForm
 
         query.RunAdapter("SELECT * FROM Games", "Games")
         Dim i As Integer
-        For i = 0 To ItemListView.Items.Count - 1
+        For i = 0 To lvwGames.Items.Count - 1
             Dim Obr As DataRow
             Obr = query.QueryResult.Tables(0).NewRow
-            With ItemListView.Items(i)
+            With lvwGames.Items(i)
                 Obr("GameTitle") = .Text
                 Obr("ExecutableAddress") = .SubItems(1).Text
                 Obr("WorkingDirectory") = .SubItems(2).Text
@@ -323,22 +323,22 @@ Partial Public Class SettingsWizardForm
     End Sub
 
     Private Sub RemoveSelectedGame(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim num As Integer = ItemListView.SelectedItems.Item(0).Index
-        ItemListView.Items.Remove(ItemListView.SelectedItems(0))
-        If ItemListView.Items.Count = 0 Then Exit Sub
-        If num > ItemListView.Items.Count - 1 Then
-            ItemListView.Items.Item(ItemListView.Items.Count - 1).Selected = True
+        Dim num As Integer = lvwGames.SelectedItems.Item(0).Index
+        lvwGames.Items.Remove(lvwGames.SelectedItems(0))
+        If lvwGames.Items.Count = 0 Then Exit Sub
+        If num > lvwGames.Items.Count - 1 Then
+            lvwGames.Items.Item(lvwGames.Items.Count - 1).Selected = True
         Else
-            ItemListView.Items.Item(num).Selected = True
+            lvwGames.Items.Item(num).Selected = True
         End If
     End Sub
 
     Private Sub GoToNextStep(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Select Case _currentStep
             Case 2
-                If SearchTextBox.Text.Trim = String.Empty Then
+                If txtMonetaryUnitSign.Text.Trim = String.Empty Then
                     MessageBoxHelper.ShowMessage(Globals.msg("Monetary"), MessageBoxButtons.OK, MessageBoxIcon.Information, Globals.msg("MonetaryCaption"))
-                    SearchTextBox.Focus()
+                    txtMonetaryUnitSign.Focus()
                     Exit Sub
                 End If
             Case 3
@@ -410,9 +410,9 @@ Partial Public Class SettingsWizardForm
 
         TLF = New TimeLimitDialog()
         If TLF.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            Dim lvi As New ListViewItem(Format(TLF.Time1.Hour, "00") & ":" & Format(TLF.Time1.Minute, "00"))
+            Dim lvi As New ListViewItem(Format(TLF.FromTime.Hour, "00") & ":" & Format(TLF.FromTime.Minute, "00"))
             With lvi.SubItems
-                .Add(Format(TLF.Time2.Hour, "00") & ":" & Format(TLF.Time2.Minute, "00"))
+                .Add(Format(TLF.ToTime.Hour, "00") & ":" & Format(TLF.ToTime.Minute, "00"))
                 .Add(TLF.Fee)
 
             End With
@@ -433,7 +433,7 @@ Partial Public Class SettingsWizardForm
                 .Add(GF.Arguments)
                 .Add(GF.ImageAddress)
             End With
-            ItemListView.Items.Add(lvi)
+            lvwGames.Items.Add(lvi)
 
         End If
     End Sub
@@ -444,16 +444,16 @@ Partial Public Class SettingsWizardForm
         Dim lvi As ListViewItem
         lvi = lvwTimeLimits.SelectedItems.Item(0)
         With TLF
-            .Time1 = DateTime.Parse(lvi.Text)
-            .Time2 = DateTime.Parse(lvi.SubItems(1).Text)
+            .FromTime = DateTime.Parse(lvi.Text)
+            .ToTime = DateTime.Parse(lvi.SubItems(1).Text)
             .Fee = lvi.SubItems(2).Text
         End With
 
         If TLF.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
 
             With TLF
-                lvi.Text = Format(.Time1.Hour, "00") & ":" & Format(.Time1.Minute, "00")
-                lvi.SubItems(1).Text = Format(.Time2.Hour, "00") & ":" & Format(.Time2.Minute, "00")
+                lvi.Text = Format(.FromTime.Hour, "00") & ":" & Format(.FromTime.Minute, "00")
+                lvi.SubItems(1).Text = Format(.ToTime.Hour, "00") & ":" & Format(.ToTime.Minute, "00")
                 lvi.SubItems(2).Text = .Fee
 
             End With
@@ -466,7 +466,7 @@ Partial Public Class SettingsWizardForm
         Dim GF As GameEntryDialog
         GF = New GameEntryDialog
         Dim lvi As ListViewItem
-        lvi = ItemListView.SelectedItems.Item(0)
+        lvi = lvwGames.SelectedItems.Item(0)
         With GF
             .Title = lvi.Text
             .ExecutableAddress = lvi.SubItems(1).Text
@@ -489,11 +489,11 @@ Partial Public Class SettingsWizardForm
     End Sub
 
     Private Sub UpdateGameButtons(ByVal sender As Object, ByVal e As System.EventArgs)
-        If ItemListView.SelectedItems.Count = 0 Then
-            RemoveButton.Enabled = False
+        If lvwGames.SelectedItems.Count = 0 Then
+            btnRemoveGame.Enabled = False
             btnEditGame.Enabled = False
         Else
-            RemoveButton.Enabled = True
+            btnRemoveGame.Enabled = True
             btnEditGame.Enabled = True
         End If
     End Sub

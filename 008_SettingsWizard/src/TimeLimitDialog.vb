@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class TimeLimitDialog
 
-    Public Property Time1() As Date
+    Public Property FromTime() As Date
         Get
             Return dtpFrom.Value
         End Get
@@ -12,7 +12,7 @@ Public Class TimeLimitDialog
         End Set
     End Property
 
-    Public Property Time2() As Date
+    Public Property ToTime() As Date
         Get
             Return dtpTo.Value
         End Get

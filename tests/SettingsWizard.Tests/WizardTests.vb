@@ -25,13 +25,13 @@ Public Class WizardTests
     <Fact>
     Public Sub FinishSavesEverythingAndTheNextStartShowsIt()
         Dim wizard As SettingsWizardForm = Harness.LoadedWizard()
-        Text(wizard, "SearchTextBox").Text = "$"
-        Harness.Member(wizard, "EnabledRadioButton").Checked = True
+        Text(wizard, "txtMonetaryUnitSign").Text = "$"
+        Harness.Member(wizard, "rdbHijri").Checked = True
         Text(wizard, "txtAdminName").Text = "Boss"
         Text(wizard, "cbxServerIPs").Text = "127.0.0.1"
         Text(wizard, "txtPort").Text = "4040"
         Text(wizard, "txtCustomText").Text = "Welcome"
-        Dim games As ListView = Harness.Member(wizard, "ItemListView")
+        Dim games As ListView = Harness.Member(wizard, "lvwGames")
         games.Items.Add(New ListViewItem(New String() {"Chess", "C:\Games\chess.exe", "C:\Games", "-full", "chess.png"}))
         Dim limits As ListView = Harness.Member(wizard, "lvwTimeLimits")
         limits.Items.Add(New ListViewItem(New String() {"08:00", "12:30", "5"}))
@@ -42,13 +42,13 @@ Public Class WizardTests
         Assert.True(wizard.IsDisposed)
         Assert.Equal("0", Harness.RunWizardFlag())
         Dim again As SettingsWizardForm = Harness.LoadedWizard()
-        Assert.Equal("$", Text(again, "SearchTextBox").Text)
-        Assert.True(Harness.Member(again, "EnabledRadioButton").Checked)
+        Assert.Equal("$", Text(again, "txtMonetaryUnitSign").Text)
+        Assert.True(Harness.Member(again, "rdbHijri").Checked)
         Assert.Equal("boss", Text(again, "txtAdminName").Text)
         Assert.Equal("127.0.0.1", Text(again, "cbxServerIPs").Text)
         Assert.Equal("4040", Text(again, "txtPort").Text)
         Assert.Equal("Welcome", Text(again, "txtCustomText").Text)
-        Dim game As ListViewItem = CType(Harness.Member(again, "ItemListView"), ListView).Items(0)
+        Dim game As ListViewItem = CType(Harness.Member(again, "lvwGames"), ListView).Items(0)
         Assert.Equal(New String() {"Chess", "C:\Games\chess.exe", "C:\Games", "-full", "chess.png"}, (From s As ListViewItem.ListViewSubItem In game.SubItems Select s.Text).ToArray())
         Dim limit As ListViewItem = CType(Harness.Member(again, "lvwTimeLimits"), ListView).Items(0)
         Assert.Equal(New String() {"08:00", "12:30", "5"}, (From s As ListViewItem.ListViewSubItem In limit.SubItems Select s.Text).ToArray())
@@ -77,7 +77,7 @@ Public Class WizardTests
         Harness.SetField(wizard, "_currentStep", 2)
         Assert.Equal(New String() {Harness.Msg("Monetary")}, Harness.Answering(Function(f) DialogResult.OK, nextStep))
         Assert.Equal(2, stepNow())
-        Text(wizard, "SearchTextBox").Text = "$"
+        Text(wizard, "txtMonetaryUnitSign").Text = "$"
         nextStep()
         Assert.Equal(3, stepNow())
 
@@ -119,7 +119,7 @@ Public Class WizardTests
         Dim wizard As SettingsWizardForm = Harness.LoadedWizard()
         Harness.SetField(wizard, "_currentStep", 5)
         Harness.CallMethod(wizard, "UpdateStepPanels")
-        Dim games As ListView = Harness.Member(wizard, "ItemListView")
+        Dim games As ListView = Harness.Member(wizard, "lvwGames")
         Dim edit As Button = Harness.Member(wizard, "btnEditGame")
         Dim fill As Func(Of Form, DialogResult) = Function(dialog)
                                                        Dim entry As GameEntryDialog = dialog
@@ -155,8 +155,8 @@ Public Class WizardTests
         Dim fee As String = "5"
         Dim fill As Func(Of Form, DialogResult) = Function(dialog)
                                                        Dim limit As TimeLimitDialog = dialog
-                                                       limit.Time1 = New Date(2026, 1, 1, 8, 0, 0)
-                                                       limit.Time2 = New Date(2026, 1, 1, 9, 15, 0)
+                                                       limit.FromTime = New Date(2026, 1, 1, 8, 0, 0)
+                                                       limit.ToTime = New Date(2026, 1, 1, 9, 15, 0)
                                                        limit.Fee = fee
                                                        Return DialogResult.OK
                                                    End Function
