@@ -47,7 +47,7 @@ Partial Class SettingsWizardForm
     Friend WithEvents RetryLabel As System.Windows.Forms.Label
     Friend WithEvents IntervalLabel As System.Windows.Forms.Label
     Friend WithEvents LimitLabel As System.Windows.Forms.Label
-    Friend WithEvents SettingsStore As MessageBoxHelper
+    Friend WithEvents MessageBoxSettings As MessageBoxHelper
     Friend WithEvents lvwTimeLimits As System.Windows.Forms.ListView
     Friend WithEvents OptionsGroupBox As System.Windows.Forms.GroupBox
     Friend WithEvents ApplyButton As System.Windows.Forms.Button
@@ -97,7 +97,7 @@ Partial Class SettingsWizardForm
     Private _components As System.ComponentModel.IContainer
 
     Public Sub New()
-        SettingsStore = New MessageBoxHelper()
+        MessageBoxSettings = New MessageBoxHelper()
         System.Windows.Forms.Application.EnableVisualStyles()
         If Globals.CurrentMode = Globals.Mode.English Then
             System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo("en-US")
