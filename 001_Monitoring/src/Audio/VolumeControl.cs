@@ -103,9 +103,8 @@ namespace Audio
 		{
 			if (mixerHandle != IntPtr.Zero)
 			{
-				// mixerClose returns 0 on success.
 				int result = MixerClose(mixerHandle);
-				if (result != 0)
+				if (result != NoError)
 				{
 					throw new VolumeControlException("Error closing volume control.\nResult = " + result.ToString("X8"));
 				}
