@@ -109,7 +109,6 @@ Partial Public Class GraphicalButton
             Return Me.m_graphicalObject
         End Get
         Set(ByVal Value As GHGraphicalObject)
-            Me.m_graphicalObject = Nothing
             Me.m_graphicalObject = Value
             ' Repaints so the next paint uses the new object's brushes, pens and style.
             Me.Invalidate()
